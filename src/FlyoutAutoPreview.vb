@@ -293,11 +293,11 @@ Partial Public NotInheritable Class FlyoutAutoPreview
                     oOlkItem = .Selection.Item(1)
 
                     'center the popup over the explorer unless a saved position is used
-                    If Not My.MySettings.Default.SavePosition Then
+                    If Not My.Settings.SavePosition Then
                         ' Division gives a Double that is rounded into the Integer. For example,
                         ' Left 100, Width 1000 and SizeX 400 give 100 + 300 = 400.
-                        x = .Left + (.Width - My.MySettings.Default.SizeX) / 2
-                        y = .Top + (.Height - My.MySettings.Default.SizeY) / 2
+                        x = .Left + (.Width - My.Settings.SizeX) / 2
+                        y = .Top + (.Height - My.Settings.SizeY) / 2
                     End If
                 End With
                 'don't open a preview unless..

@@ -61,7 +61,7 @@ Partial Class SettingsForm
         Me.lblFont = New System.Windows.Forms.Label
         Me.lblBorderColor = New System.Windows.Forms.Label
         Me.btnBorderColor = New System.Windows.Forms.Button
-        Me.fwcPreview = New FlyoutAutoPreview.FlyoutViewControl
+        Me.fwcPreview = New Global.FlyoutAutoPreview.FlyoutViewControl
         Me.tpAbout = New System.Windows.Forms.TabPage
         Me.tlpAbout = New System.Windows.Forms.TableLayoutPanel
         Me.tbDescription = New System.Windows.Forms.TextBox
@@ -540,7 +540,7 @@ Partial Class SettingsForm
     Friend WithEvents tpAppearance As System.Windows.Forms.TabPage
     Friend WithEvents tlpGeneral As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents tlpAppearance As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents fwcPreview As FlyoutAutoPreview.FlyoutViewControl
+    Friend WithEvents fwcPreview As Global.FlyoutAutoPreview.FlyoutViewControl
     Friend WithEvents lblBorderColor As System.Windows.Forms.Label
     Friend WithEvents btnBorderColor As System.Windows.Forms.Button
     Friend WithEvents ckbMarkAsRead As System.Windows.Forms.CheckBox
