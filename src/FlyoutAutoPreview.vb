@@ -173,6 +173,49 @@ Partial Public NotInheritable Class FlyoutAutoPreview
 
 #End Region
 
+#Region "Startup"
+    ''' <summary>
+    ''' Load the settings, listen to the explorer's selection and add the toolbar
+    ''' </summary>
+    ''' <param name="sender"></param>
+    ''' <param name="e"></param>
+    ''' <remarks></remarks>
+    Private Sub AddIn_Startup(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Startup
+        loadSettings(sender, e)
+
+        oExplorer = Application.ActiveExplorer()
+        AddHandler oExplorer.SelectionChange, AddressOf showFlyoutPreview
+
+        If bFirstRunCB And Not isToolBarExists(sNamespace) Then
+            tbarFlyoutAutoPreview = oExplorer.CommandBars.Add(sNamespace, Office.MsoBarPosition.msoBarTop, False, True)
+
+            btnTurnFlyoutOn = tbarFlyoutAutoPreview.Controls.Add(Office.MsoControlType.msoControlButton)
+            btnTurnFlyoutOn.Caption = "Flyout Preview"
+            btnTurnFlyoutOn.TooltipText = "Turn the flyout preview on or off"
+            btnTurnFlyoutOn.Style = Office.MsoButtonStyle.msoButtonIconAndCaption
+            toggleButtonState()
+
+            btnSettings = tbarFlyoutAutoPreview.Controls.Add(Office.MsoControlType.msoControlButton)
+            btnSettings.Caption = "Settings"
+            btnSettings.TooltipText = "Flyout preview settings"
+            btnSettings.Style = Office.MsoButtonStyle.msoButtonIconAndCaption
+
+            Try
+                Dim oConverter As New ImageToPictureDispConverter
+                btnTurnFlyoutOn.Picture = oConverter.GetIPictureDispFromImage(My.Resources.flyoutautopreview_32x32)
+                btnTurnFlyoutOn.Mask = oConverter.GetIPictureDispFromImage(My.Resources.flyoutautopreview_32x32_mask)
+                btnSettings.Picture = btnTurnFlyoutOn.Picture
+                btnSettings.Mask = btnTurnFlyoutOn.Mask
+            Catch ex As NotImplementedException
+                'no COM pictures (Mono): the buttons keep their captions
+            End Try
+
+            tbarFlyoutAutoPreview.Visible = True
+            bFirstRunCB = False
+        End If
+    End Sub
+#End Region
+
 #Region "Settings"
     ''' <summary>
     ''' Reload the add-in settings
@@ -226,7 +269,7 @@ Partial Public NotInheritable Class FlyoutAutoPreview
     Public Sub showSettings() Handles btnSettings.Click
         formSettings = New SettingsForm()
         AddHandler formSettings.FormClosed, AddressOf loadSettings
-        AddHandler formSettings.FormClosing, AddressOf removeSettingsHandler
+        AddHandler formSettings.FormClosed, AddressOf removeSettingsHandler
         formSettings.ShowDialog()
     End Sub
 

@@ -44,11 +44,11 @@ Namespace Microsoft.Office.Interop.Outlook
         End Function
     End Class
 
-    ''' <summary>The folder's window: the command bars above, the items below, unread ones in bold.</summary>
+    ''' <summary>The folder's window: the command bars above, the items below, unread ones marked.</summary>
     Public Class Explorer
         Inherits Form
 
-        Private ReadOnly list As New ListView With {.View = View.Details, .Dock = DockStyle.Fill, .FullRowSelect = True, .HideSelection = False}
+        Private ReadOnly list As New ListBox With {.Dock = DockStyle.Fill, .SelectionMode = SelectionMode.MultiExtended, .IntegralHeight = False}
 
         Public Event SelectionChange()
 
@@ -56,13 +56,9 @@ Namespace Microsoft.Office.Interop.Outlook
             Text = "Inbox"
             Size = New Size(800, 500)
             CommandBars = New Microsoft.Office.Core.CommandBars(Me)
-            list.Columns.Add("From", 200)
-            list.Columns.Add("Subject", 560)
             For Each item As MailItem In items
-                item.Row = list.Items.Add(item.SenderName)
-                item.Row.SubItems.Add(item.Subject)
-                item.Row.Tag = item
-                item.UnRead = item.UnRead
+                item.List = list
+                list.Items.Add(item)
             Next
             Controls.Add(list)
             AddHandler list.SelectedIndexChanged, Sub() RaiseEvent SelectionChange()
@@ -72,7 +68,7 @@ Namespace Microsoft.Office.Interop.Outlook
 
         Public ReadOnly Property Selection() As Selection
             Get
-                Return New Selection(list.SelectedItems.Cast(Of ListViewItem)().Select(Function(row) row.Tag).ToList())
+                Return New Selection(list.SelectedItems.Cast(Of Object)().ToList())
             End Get
         End Property
     End Class
@@ -98,7 +94,7 @@ Namespace Microsoft.Office.Interop.Outlook
     Public Class MailItem
         Private ReadOnly contacts As List(Of ContactItem)
         Private isUnRead As Boolean
-        Friend Row As ListViewItem
+        Friend List As ListBox
 
         ''' <summary>A new, empty message.</summary>
         Friend Sub New(ByVal contacts As List(Of ContactItem))
@@ -150,9 +146,14 @@ Namespace Microsoft.Office.Interop.Outlook
             End Get
             Set(ByVal value As Boolean)
                 isUnRead = value
-                If Row IsNot Nothing Then Row.Font = New Font(Row.ListView.Font, If(value, FontStyle.Bold, FontStyle.Regular))
+                If List IsNot Nothing Then List.Invalidate()
             End Set
         End Property
+
+        ''' <summary>The item's line in the explorer: unread ones marked with a dot.</summary>
+        Public Overrides Function ToString() As String
+            Return If(UnRead, "● ", "   ") & SenderName & ": " & Subject
+        End Function
 
         Public ReadOnly Property GetInspector() As Inspector
             Get
