@@ -44,7 +44,7 @@ Friend Module Host
         Next
     End Sub
 
-    ''' <summary>Closes every flyout, then selects the given rows of the explorer (none for an empty selection).</summary>
+    ''' <summary>Closes every flyout, then selects the given row of the explorer, or none.</summary>
     Friend Sub SelectItems(ByVal ParamArray rows As Integer())
         For Each flyout As Global.FlyoutAutoPreview.FlyoutView In Flyouts()
             flyout.Close()
