@@ -17,7 +17,7 @@ Public Class SettingsForm
         lnkTorrizo.Links.Add(0, lnkTorrizo.Text.Length, lnkTorrizo.Text)
 
         ' Handlers from the Handles clause are attached when the field is assigned, so
-        ' SettingsForm_Shutdown (save, then dispose) runs before this Close handler.
+        ' SettingsForm_Shutdown (save) runs before this Close handler.
         AddHandler btnOk.Click, AddressOf Close
     End Sub
 
@@ -207,7 +207,6 @@ Public Class SettingsForm
 
     Private Sub SettingsForm_Shutdown() Handles btnOk.Click
         saveSettings()
-        Me.Dispose()
     End Sub
 
 End Class

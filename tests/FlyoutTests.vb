@@ -167,7 +167,7 @@ Public Class FlyoutTests
         Host.Pump()
     End Sub
 
-    ''' <summary>Presses the mouse on the control, moves the pointer by dx, dy and lets go.</summary>
+    ''' <summary>Presses the mouse on the control, moves the pointer by dx, dy, lets go and moves the pointer off.</summary>
     Private Shared Sub Drag(ByVal control As Control, ByVal dx As Integer, ByVal dy As Integer)
         Dim at As Point = control.PointToScreen(New Point(2, 2))
         Cursor.Position = at
@@ -175,5 +175,6 @@ Public Class FlyoutTests
         Cursor.Position = New Point(at.X + dx, at.Y + dy)
         Raise(control, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 2 + dx, 2 + dy, 0))
         Raise(control, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 2 + dx, 2 + dy, 0))
+        Cursor.Position = Point.Empty
     End Sub
 End Class

@@ -15,9 +15,7 @@ Friend Module Host
     Sub New()
         ' Mono resets only the settings that it has loaded: they are read before they are reset.
         Dim loaded As Boolean = Settings.TurnFlyoutOn
-        Settings.Reset()
-        ' No reopen delay, so that each test can open any item; the delay's own test sets one.
-        Settings.DontShowOften = 0
+        ResetSettings()
         Application = New Outlook.Application("mailbox")
         AddIn = New Global.FlyoutAutoPreview.FlyoutAutoPreview()
         Dim entry As IOfficeEntryPoint = AddIn
@@ -77,19 +75,44 @@ Friend Module Host
         Return Explorer.Controls.OfType(Of ToolStrip)().SelectMany(Function(bar) bar.Items.OfType(Of ToolStripButton)()).Single(Function(b) b.Text = caption)
     End Function
 
-    ''' <summary>Clicks the Settings button and runs the action on the modal dialog it opens.</summary>
+    ''' <summary>
+    ''' Clicks the Settings button and runs the action on the modal dialog it opens. The action
+    ''' closes the dialog; when it fails, the dialog is closed and its failure thrown here.
+    ''' </summary>
     Friend Sub WithSettingsDialog(ByVal action As Action(Of Global.FlyoutAutoPreview.SettingsForm))
+        Dim failure As Exception = Nothing
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    Dim dialog = System.Windows.Forms.Application.OpenForms.OfType(Of Global.FlyoutAutoPreview.SettingsForm)().FirstOrDefault()
                                    If dialog Is Nothing OrElse Not dialog.Visible Then Return
                                    timer.Stop()
-                                   action(dialog)
+                                   Try
+                                       action(dialog)
+                                   Catch ex As Exception
+                                       failure = ex
+                                       dialog.Close()
+                                   End Try
                                End Sub
         timer.Start()
         ToolbarButton("Settings").PerformClick()
         timer.Dispose()
         Pump()
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ''' <summary>
+    ''' The default settings, but no reopen delay, so that each test can open any item; the delay's
+    ''' own test sets one.
+    ''' </summary>
+    Friend Sub ResetSettings()
+        Settings.Reset()
+        Settings.DontShowOften = 0
+    End Sub
+
+    ''' <summary>Back to the settings that the tests start with, in force in the add-in.</summary>
+    Friend Sub RestoreSettings()
+        ResetSettings()
+        ReloadSettings()
     End Sub
 
     ''' <summary>Opens the settings and cancels them, which reloads the stored settings.</summary>
