@@ -71,7 +71,7 @@ Namespace Microsoft.Office.Core
             Me.strip = strip
         End Sub
 
-        Public Function Add(ByVal Type As MsoControlType, Optional ByVal Temporary As Boolean = True) As CommandBarButton
+        Public Function Add(ByVal Type As MsoControlType) As CommandBarButton
             Dim button As New CommandBarButton()
             strip.Items.Add(button.Item)
             Return button
