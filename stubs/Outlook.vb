@@ -68,27 +68,32 @@ Namespace Microsoft.Office.Interop.Outlook
 
         Public ReadOnly Property Selection() As Selection
             Get
-                Return New Selection(list.SelectedItems.Cast(Of Object)().ToList())
+                Return New Selection(list.SelectedItems.Cast(Of Object)())
             End Get
         End Property
     End Class
 
-    Public Class Selection
-        Private ReadOnly items As IList(Of Object)
-
-        Friend Sub New(ByVal items As IList(Of Object))
-            Me.items = items
-        End Sub
+    ''' <summary>A list that Outlook counts from 1.</summary>
+    Public MustInherit Class OneBasedList(Of T)
+        Protected ReadOnly List As New List(Of T)
 
         Public ReadOnly Property Count() As Integer
             Get
-                Return items.Count
+                Return List.Count
             End Get
         End Property
 
-        Public Function Item(ByVal Index As Integer) As Object
-            Return items(Index - 1)
+        Public Function Item(ByVal Index As Integer) As T
+            Return List(Index - 1)
         End Function
+    End Class
+
+    Public Class Selection
+        Inherits OneBasedList(Of Object)
+
+        Friend Sub New(ByVal items As IEnumerable(Of Object))
+            List.AddRange(items)
+        End Sub
     End Class
 
     Public Class MailItem
@@ -191,8 +196,9 @@ Namespace Microsoft.Office.Interop.Outlook
     End Class
 
     Public Class Recipients
+        Inherits OneBasedList(Of Recipient)
+
         Private ReadOnly contacts As List(Of ContactItem)
-        Private ReadOnly list As New List(Of Recipient)
 
         Friend Sub New(ByVal contacts As List(Of ContactItem))
             Me.contacts = contacts
@@ -200,18 +206,8 @@ Namespace Microsoft.Office.Interop.Outlook
 
         Public Function Add(ByVal Name As String) As Recipient
             Dim recipient As New Recipient(Name, contacts)
-            list.Add(recipient)
+            List.Add(recipient)
             Return recipient
-        End Function
-
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return list.Count
-            End Get
-        End Property
-
-        Public Function Item(ByVal Index As Integer) As Recipient
-            Return list(Index - 1)
         End Function
     End Class
 
