@@ -268,7 +268,11 @@ Partial Public NotInheritable Class FlyoutAutoPreview
     ''' <remarks></remarks>
     Public Sub showSettings() Handles btnSettings.Click
         formSettings = New SettingsForm()
+        ' The reload after the dialog reads the on/off state too: it gets the toolbar's, and the
+        ' button then shows what was reloaded (Reset turns the preview on again).
+        My.Settings.TurnFlyoutOn = bTurnFlyoutOn
         AddHandler formSettings.FormClosed, AddressOf loadSettings
+        AddHandler formSettings.FormClosed, AddressOf toggleButtonState
         AddHandler formSettings.FormClosed, AddressOf removeSettingsHandler
         formSettings.ShowDialog()
     End Sub
@@ -498,17 +502,27 @@ Partial Public NotInheritable Class FlyoutAutoPreview
             ' Concatenating onto Nothing yields just the symbol. Ctrl adds "^" and Alt adds "%".
             If .Control Then sKeyL += "^"
             If .Alt Then sKeyL += "%"
-            ' The Keys name in lower case, for example Keys.A becomes "a".
+            ' The Keys name in lower case, for example Keys.A becomes "a"; a digit key, D1 or
+            ' NumPad1, becomes its digit.
             sKeyS = e.KeyCode.ToString.ToLower
+            If sKeyS Like "d#" Or sKeyS Like "numpad#" Then sKeyS = sKeyS.Substring(sKeyS.Length - 1)
             If sKeyS = "return" Then sKeyS = "enter"
+            ' Named keys that SendKeys spells otherwise.
+            If sKeyS = "next" Then sKeyS = "pgdn"
+            If sKeyS = "prior" Then sKeyS = "pgup"
+            If sKeyS = "back" Then sKeyS = "backspace"
+            If sKeyS = "space" Then sKeyS = " "
 
             If sKeyS = "down" Or sKeyS = "up" Or sKeyS = "right" Or _
-               sKeyS = "left" Or sKeyS = "enter" Or sKeyS = "delete" Then
+               sKeyS = "left" Or sKeyS = "enter" Or sKeyS = "delete" Or _
+               sKeyS = "tab" Or sKeyS = "home" Or sKeyS = "end" Or _
+               sKeyS = "pgdn" Or sKeyS = "pgup" Or sKeyS = "insert" Or sKeyS = "backspace" Or _
+               sKeyS Like "f#" Or sKeyS Like "f1[0-6]" Then
                 ' SendKeys needs braces around named keys, for example Down becomes "{down}".
                 sKeyS = "{" & sKeyS & "}"
             End If
-            ' An upper-case letter makes SendKeys add Shift, so Ctrl+Shift+R is sent as "^R".
-            If .Shift Then sKeyS = sKeyS.ToUpper
+            ' Shift adds "+", so Ctrl+Shift+R is sent as "^+r".
+            If .Shift Then sKeyL += "+"
         End With
 
         sKeyL += sKeyS

@@ -96,6 +96,12 @@ Public Class FlyoutTests
         Host.Pump()
         Assert.Equal(1, Host.Items.SelectedIndex)
         Assert.Equal("Your invoice 4711", Host.Flyouts().Single().lblSubject.Text)
+        Host.Press(Host.Flyouts().Single(), Keys.Home)
+        Host.Pump()
+        Assert.Equal(0, Host.Items.SelectedIndex)
+        Host.Press(Host.Flyouts().Single(), Keys.End Or Keys.Shift)
+        Host.Pump()
+        Assert.Equal(3, Host.Items.SelectedIndices.Count)
     End Sub
 
     <Fact>

@@ -88,6 +88,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub ResetRestoresTheDefaultsAndCancelKeepsTheStoredSettings()
         Host.Settings.SizeX = 500
+        Host.ToolbarButton("Flyout Preview").PerformClick()
         Host.WithSettingsDialog(Sub(dialog)
                                     dialog.btnReset.PerformClick()
                                     Assert.Equal("300", dialog.cmbSizeX.Text)
@@ -98,6 +99,7 @@ Public Class SettingsTests
                                 End Sub)
         Assert.Equal(300, Host.Settings.SizeX)
         Assert.True(Host.Settings.UseShortcuts)
+        Assert.True(Host.ToolbarButton("Flyout Preview").Checked)
         Host.RestoreSettings()
     End Sub
 

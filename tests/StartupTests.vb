@@ -18,6 +18,7 @@ Public Class StartupTests
         toggle.PerformClick()
         Assert.False(toggle.Checked)
         Assert.False(open.IsDisposed)
+        Host.ReloadSettings()
         Host.SelectItems(1)
         Assert.Empty(Host.Flyouts())
         toggle.PerformClick()
