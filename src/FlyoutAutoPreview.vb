@@ -456,18 +456,15 @@ Partial Public NotInheritable Class FlyoutAutoPreview
                 Exit Sub
             Case Keys.Menu + Keys.Control + Keys.Alt
                 Exit Sub
-            ' Keys.Space + Keys.Back is 32 + 8 = 40, which is Keys.Down, so this case is
-            ' Shift+Down. Shift with the arrow keys and Ctrl+C stay in the flyout so text can be
-            ' selected and copied.
-            Case Keys.Space + Keys.Back + Keys.Shift
+            ' Shift with the arrow keys and Ctrl+C stay in the flyout so text can be selected and
+            ' copied.
+            Case Keys.Down + Keys.Shift
                 Exit Sub
             Case Keys.Up + Keys.Shift
                 Exit Sub
             Case Keys.Right + Keys.Shift
                 Exit Sub
-            ' Keys.Space + Keys.LButton + Keys.MButton is 32 + 1 + 4 = 37, which is Keys.Left, so
-            ' this case is Shift+Left.
-            Case Keys.Space + Keys.LButton + Keys.MButton + Keys.Shift
+            Case Keys.Left + Keys.Shift
                 Exit Sub
             Case Keys.C + Keys.Control
                 Exit Sub
