@@ -169,7 +169,6 @@ Public Class SettingsForm
 
     Private Sub setFont(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFont.Click
         ' The shared dialog instance keeps the last choice between clicks.
-        Dim diaFont = Me.diaFont
         If diaFont.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         btnFont.Text = diaFont.Font.Name & ", " & diaFont.Font.SizeInPoints.ToString & ", " & diaFont.Font.Style.ToString
@@ -178,7 +177,6 @@ Public Class SettingsForm
     End Sub
 
     Private Sub setForeColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnForeColor.Click
-        Dim diaColor = Me.diaColor
         If diaColor.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         btnForeColor.Text = diaColor.Color.Name
@@ -188,7 +186,6 @@ Public Class SettingsForm
     End Sub
 
     Private Sub setBackColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackColor.Click
-        Dim diaColor = Me.diaColor
         If diaColor.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         btnBackColor.Text = diaColor.Color.Name
@@ -197,7 +194,6 @@ Public Class SettingsForm
     End Sub
 
     Private Sub setBorderColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBorderColor.Click
-        Dim diaColor = Me.diaColor
         If diaColor.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         btnBorderColor.Text = diaColor.Color.Name
